@@ -18,9 +18,10 @@ Namespace System.Management
         Public Function GetRelated(ByVal relatedClass As String) As ManagementObject()
             ' The drive letter is the first character inside the key's quotes, e.g. "E:" or "E".
             Dim letter As Char = Char.ToUpper(Key.Split(""""c)(1)(0))
-            Dim image As String = Path.Combine( _
-                If(Environment.GetEnvironmentVariable("LANLALIO_DISKS"), ""), letter & ".img")
-            If Not File.Exists(image) Then Return New ManagementObject() {}
+            Dim folder As String = Environment.GetEnvironmentVariable("LANLALIO_DISKS")
+            If folder Is Nothing OrElse Not File.Exists(Path.Combine(folder, letter & ".img")) Then
+                Return New ManagementObject() {}
+            End If
 
             If String.Equals(relatedClass, "Win32_DiskPartition", StringComparison.OrdinalIgnoreCase) Then
                 Return New ManagementObject() {New ManagementObject("Win32_DiskPartition=""" & letter & """")}
