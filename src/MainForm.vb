@@ -371,5 +371,6 @@ Public Class MainForm
         ' transparent.
         ia.SetColorKey(Logo.GetPixel(0, 0), Logo.GetPixel(0, 0))
         e.Graphics.DrawImage(Logo, New Rectangle(0, 0, Logo.Width, Logo.Height), 0, 0, Logo.Width, Logo.Height, GraphicsUnit.Pixel, ia)
+        ia.Dispose()
     End Sub
 End Class

@@ -25,6 +25,7 @@
 #define FSCTL_LOCK_VOLUME 0x90018
 #define FSCTL_UNLOCK_VOLUME 0x9001C
 #define SHFMT_ERROR (-1)
+#define SHFMT_ID_DEFAULT 0xFFFF
 #define MAX_HANDLES 1024
 
 enum { OPENED = 1, LOCKED = 2 };
@@ -109,18 +110,25 @@ int DeviceIoControl(intptr_t h, uint32_t code, void *in, uint32_t in_size, void 
     }
 }
 
-int32_t SetFilePointer(intptr_t h, uint32_t distance, int32_t distance_high, uint32_t method)
+int32_t SetFilePointer(intptr_t h, uint32_t distance, int32_t *distance_high, uint32_t method)
 {
-    off_t position;
+    off_t position, move;
 
     if (!is_open(h) || method > 2)
         return INVALID_SET_FILE_POINTER;
     /* Methods 0, 1 and 2 count from the start, the current position and the end, as SEEK_SET,
-     * SEEK_CUR and SEEK_END do. Win32api passes no high part (0), so as in Windows the distance
-     * is a signed 32-bit value. */
-    position = lseek((int)h, (off_t)(int32_t)distance, (int)method);
+     * SEEK_CUR and SEEK_END do. As in Windows, without a high part (null) the distance is a
+     * signed 32-bit value; with one, the two make a signed 64-bit distance, and the high part of
+     * the new position is written back to it. */
+    if (distance_high == NULL)
+        move = (off_t)(int32_t)distance;
+    else
+        move = (off_t)(int64_t)(((uint64_t)(uint32_t)*distance_high << 32) | distance);
+    position = lseek((int)h, move, (int)method);
     if (position < 0)
         return INVALID_SET_FILE_POINTER;
+    if (distance_high != NULL)
+        *distance_high = (int32_t)(position >> 32);
     return (int32_t)(uint32_t)position;
 }
 
@@ -151,14 +159,15 @@ int WriteFile(intptr_t h, const unsigned char *buffer, uint32_t size, uint32_t *
     return 1;
 }
 
-/* Formats (clears) the image of drive number drive (A = 0): every byte becomes zero. */
+/* Formats (clears) the image of drive number drive (A = 0): every byte becomes zero. The default
+ * format ID is the only one taken. */
 int SHFormatDrive(intptr_t hwnd, int drive, int format_id, int options)
 {
     char path[4096];
     off_t size;
     int fd, cleared;
 
-    if (drive < 0 || drive >= 26 || !image_path((char)('A' + drive), path, sizeof path))
+    if (format_id != SHFMT_ID_DEFAULT || drive < 0 || drive >= 26 || !image_path((char)('A' + drive), path, sizeof path))
         return SHFMT_ERROR;
     fd = open(path, O_RDWR);
     if (fd < 0)

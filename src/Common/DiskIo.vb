@@ -87,7 +87,7 @@ Module DiskIo
             driveIsUnicode = 1
         End If
 
-        ret = Win32api.SHFormatDrive(Handle, driveNum, -1, _
+        ret = Win32api.SHFormatDrive(Handle, driveNum, Win32api.SHFMT_ID_DEFAULT, _
                                      driveIsUnicode)
         ' SHFormatDrive returns -2 when the user cancels the dialog. Other negative values mean
         ' the drive was not formatted.
@@ -223,12 +223,12 @@ Module DiskIo
         If Size Mod 512 <> 0 Then Return DEVERR_SIZE
 
         Dim numBytesToRead As UInteger = CType(Size, UInteger)
-        ' Byte offset from sector number, e.g. sector 8 is 4096. SectNo * 512 must fit in an
-        ' Integer, so SectNo can be at most 4194303.
-        Dim offset As Integer = SectNo * 512
+        ' Byte offset from sector number, e.g. sector 8 is 4096, passed as its low and high
+        ' 32 bits.
+        Dim offset As Long = CLng(SectNo) * 512
 
         ' Move method 0 seeks from the start of the disk. -1 is the failure return.
-        ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, CType(offset, UInteger), 0, 0)
+        ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, CType(offset And &HFFFFFFFFL, UInteger), CInt(offset >> 32), 0)
         If ret = -1 Then Return DEVERR_SEEK
         ret = Win32api.ReadFile(DiskHandle.PhyDrv, Data, numBytesToRead, bytesRead, Nothing)
         If ret = 0 Then Return DEVERR_ACCESS
@@ -256,9 +256,9 @@ Module DiskIo
         Dim numBytesToWrite As UInteger = CType(Size, UInteger)
         Dim bytesWriten As UInteger
 
-        ' Same sector-to-byte conversion and Integer range as DiskRead.
-        Dim offset As UInteger = CType(SectNo * 512, UInteger)
-        ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, offset, 0, 0)
+        ' Same sector-to-byte conversion as DiskRead.
+        Dim offset As Long = CLng(SectNo) * 512
+        ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, CType(offset And &HFFFFFFFFL, UInteger), CInt(offset >> 32), 0)
         If ret = -1 Then Return DEVERR_SEEK
         ret = Win32api.WriteFile(DiskHandle.PhyDrv, Data, numBytesToWrite, bytesWriten, Nothing)
         If ret = 0 Then Return DEVERR_ACCESS

@@ -39,7 +39,7 @@ Friend Module Win32api
     ByVal lpOverlapped As System.Threading.Overlapped) As Integer
     Public Declare Auto Function SetFilePointer Lib "kernel32.dll" ( _
     ByVal hFile As IntPtr, ByVal lDistanceToMove As UInt32, _
-    ByVal lDistanceToMoveHigh As Integer, ByVal dwMoveMethod As UInt32) As Integer
+    ByRef lDistanceToMoveHigh As Integer, ByVal dwMoveMethod As UInt32) As Integer
     ''' <summary>
     ''' Drive is a zero-based drive number; a negative result is one of the SHFMT_ codes below.
     ''' </summary>
@@ -69,7 +69,7 @@ Friend Module Win32api
     ''' SetFilePointer.
     ''' </summary>
     Public Const INVALID_SET_FILE_POINTER As Integer = &HFFFFFFFF
-    Public Const SHFMT_ID_DEFAULT As Integer = &HFFFFFFFF
+    Public Const SHFMT_ID_DEFAULT As Integer = &HFFFF
     Public Const SHFMT_ERROR As Integer = -1
     Public Const SHFMT_CANCEL As Integer = -2
     Public Const SHFMT_NOFORMAT As Integer = -3

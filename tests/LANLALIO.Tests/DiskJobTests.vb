@@ -82,6 +82,34 @@ Public Class DiskJobTests
     End Sub
 
     <Fact>
+    Public Sub ReadAndWriteReachSectorsPastFourGigabytes()
+        ' A sparse 5 GB image; sector 9000000 starts at byte 4608000000.
+        Const Sector As Integer = 9000000
+        Dim marker As Byte() = Enumerable.Repeat(CByte(&H5A), 512).ToArray()
+        Using disk As New FileStream(Image, FileMode.Create)
+            disk.SetLength(5L << 30)
+            disk.Seek(CLng(Sector) * 512, SeekOrigin.Begin)
+            disk.Write(marker, 0, 512)
+        End Using
+
+        Dim buffer(511) As Byte
+        Assert.Equal(DiskIo.DEVERR_SUCCESS, DiskIo.DiskOpen("E:\"))
+        Try
+            Assert.Equal(DiskIo.DEVERR_SUCCESS, DiskIo.DiskRead(Sector, buffer, 512))
+            Assert.Equal(marker, buffer)
+            Assert.Equal(DiskIo.DEVERR_SUCCESS, DiskIo.DiskWrite(Sector + 1, marker, 512))
+        Finally
+            DiskIo.DiskClose()
+        End Try
+
+        Using disk As FileStream = File.OpenRead(Image)
+            disk.Seek((CLng(Sector) + 1) * 512, SeekOrigin.Begin)
+            disk.Read(buffer, 0, 512)
+        End Using
+        Assert.Equal(marker, buffer)
+    End Sub
+
+    <Fact>
     Public Sub DiskIoErrorCodes()
         MakeDisk(True)
         Dim buffer(1023) As Byte
