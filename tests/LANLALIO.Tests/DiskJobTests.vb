@@ -106,6 +106,7 @@ Public Class DiskJobTests
             disk.Seek((CLng(Sector) + 1) * 512, SeekOrigin.Begin)
             disk.Read(buffer, 0, 512)
         End Using
+        File.Delete(Image)
         Assert.Equal(marker, buffer)
     End Sub
 
