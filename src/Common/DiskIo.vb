@@ -285,8 +285,8 @@ Module DiskIo
                         IntPtr.Zero)
 
         ' The invalid handle value -1 is turned into zero, which VolumeLock tests for.
-        If handle.ToInt32 = -1 Then Return CType(0, IntPtr)
-        Return CType(handle, IntPtr)
+        If handle.ToInt32 = -1 Then Return IntPtr.Zero
+        Return handle
 
     End Function
 
