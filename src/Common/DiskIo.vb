@@ -89,9 +89,9 @@ Module DiskIo
 
         ret = Win32api.SHFormatDrive(Handle, driveNum, Win32api.SHFMT_ID_DEFAULT, _
                                      driveIsUnicode)
-        ' SHFormatDrive returns -2 when the user cancels the dialog. Other negative values mean
-        ' the drive was not formatted.
-        If ret = -2 Then
+        ' SHFormatDrive returns SHFMT_CANCEL when the user cancels the dialog. Other negative
+        ' values mean the drive was not formatted.
+        If ret = Win32api.SHFMT_CANCEL Then
             Return DEVERR_CANCEL
         ElseIf ret < 0 Then
             Return DEVERR_ACCESS
@@ -227,9 +227,9 @@ Module DiskIo
         ' 32 bits.
         Dim offset As Long = CLng(SectNo) * 512
 
-        ' Move method 0 seeks from the start of the disk. -1 is the failure return.
+        ' Move method 0 seeks from the start of the disk.
         ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, CType(offset And &HFFFFFFFFL, UInteger), CInt(offset >> 32), 0)
-        If ret = -1 Then Return DEVERR_SEEK
+        If ret = Win32api.INVALID_SET_FILE_POINTER Then Return DEVERR_SEEK
         ret = Win32api.ReadFile(DiskHandle.PhyDrv, Data, numBytesToRead, bytesRead, Nothing)
         If ret = 0 Then Return DEVERR_ACCESS
 
@@ -259,7 +259,7 @@ Module DiskIo
         ' Same sector-to-byte conversion as DiskRead.
         Dim offset As Long = CLng(SectNo) * 512
         ret = Win32api.SetFilePointer(DiskHandle.PhyDrv, CType(offset And &HFFFFFFFFL, UInteger), CInt(offset >> 32), 0)
-        If ret = -1 Then Return DEVERR_SEEK
+        If ret = Win32api.INVALID_SET_FILE_POINTER Then Return DEVERR_SEEK
         ret = Win32api.WriteFile(DiskHandle.PhyDrv, Data, numBytesToWrite, bytesWriten, Nothing)
         If ret = 0 Then Return DEVERR_ACCESS
 

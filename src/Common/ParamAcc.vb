@@ -192,7 +192,7 @@ Friend Module ParamAcc
         '識別コードの比較 
         For Num = 0 To Identifier.Length - 1
             If Buffer(Num) <> Identifier(Num) Then
-                Return -10
+                Return DiskIo.DEVERR_DATA
             End If
         Next
         '値の代入 
