@@ -70,7 +70,7 @@ Module DiskIo
         Dim ret As Integer
         Dim driveNum As Integer = 3
         Dim driveLetter As Char
-        Dim driveIsUnicode As Integer = 0
+        Dim formatOptions As Integer = 0
 
         ' Checked first because Chars(0) throws on an empty string.
         If Drive = String.Empty Then
@@ -82,13 +82,13 @@ Module DiskIo
         driveNum = Asc(driveLetter) - 65
 
         If Environment.OSVersion.Platform = PlatformID.Win32NT Then
-            driveIsUnicode = 0
+            formatOptions = 0
         Else
-            driveIsUnicode = 1
+            formatOptions = 1
         End If
 
         ret = Win32api.SHFormatDrive(Handle, driveNum, Win32api.SHFMT_ID_DEFAULT, _
-                                     driveIsUnicode)
+                                     formatOptions)
         ' SHFormatDrive returns SHFMT_CANCEL when the user cancels the dialog. Other negative
         ' values mean the drive was not formatted.
         If ret = Win32api.SHFMT_CANCEL Then
